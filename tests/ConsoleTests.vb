@@ -14,8 +14,8 @@ Public Class ConsoleTests
     End Function
 
     Private Function Tmux(ParamArray strArgs() As String) As String
-        Dim info As New ProcessStartInfo("tmux", "-L systests " & String.Join(" ", strArgs.Select(Function(a) """" & a & """"))) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim info As New ProcessStartInfo("tmux", "-u -L systests " & String.Join(" ", strArgs.Select(Function(a) """" & a & """"))) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         Using p = Process.Start(info)
             Dim strOut = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
@@ -35,7 +35,7 @@ Public Class ConsoleTests
     Private Function Start(ByVal strEnergy As String, ParamArray strAnswers() As String) As String
         Dim strSession = "sys" & Guid.NewGuid().ToString("N")
         Tmux("new-session", "-d", "-s", strSession, "-x", "200", "-y", "50",
-             "env DAM3000M_ENERGY=" & strEnergy & " mono '" & strExe & "'; echo 程序结束; sleep 60")
+             "env LANG=C.UTF-8 DAM3000M_ENERGY=" & strEnergy & " mono '" & strExe & "'; echo 程序结束; sleep 60")
         Dim strPrompts() = {"请选择串口", "115200 bps", "请输入设备地址", "请输入首通道", "请输入末通道"}
         For nIndex = 0 To strAnswers.GetUpperBound(0)
             WaitFor(strSession, strPrompts(nIndex))
