@@ -110,6 +110,8 @@ Public Class Form1
         ' hDevice without releasing the first one.
         Button_CreateDevice.Enabled = False
         Button_ReleaseDevice.Enabled = True
+        ' Release stops the poll timer; it runs again here if 定时读DI is still ticked.
+        Timer_DI.Enabled = CheckBox_getdi.Checked
 
         
         CheckBox_DO0.Enabled = True

@@ -82,6 +82,7 @@ Module Sys
         bRet = DAM3000M_InitDevice(hDevice, lBaud, 0, 100)
         If (bRet = False) Then
             Console.WriteLine("初始化设备失败")
+            DAM3000M_ReleaseDevice(hDevice)
             Exit Sub
         End If
 
