@@ -45,7 +45,7 @@ Public Class ConsoleTests
     End Function
 
     <Fact>
-    Public Sub Job7_PrintsBothModesByChannelUntilAKey()
+    Public Sub PrintsBothModesByChannelUntilAKey()
         Dim strSession = Start("100,200,300,400,500,600,700,800,11,12,13,14,15,16,17,4096", "1", "3", "1", "2", "7")
         Try
             WaitFor(strSession, "ch[2]=&H12C  ch[3]=&H190" & vbLf & "ch[4]=&H1F4  ch[5]=&H258  ch[6]=&H2BC  ch[7]=&H320")

@@ -73,7 +73,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Job1_OpensWithListsAndNoDevice()
+    Public Sub OpensWithListsAndNoDevice()
         Using f = Open()
             Assert.Equal(Enumerable.Range(1, 255), f.ComboBox_COMNum.Items.Cast(Of Integer))
             Assert.Equal(Enumerable.Range(1, 255), f.ComboBox_devID.Items.Cast(Of Integer))
@@ -84,7 +84,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Job2_CreateShowsTypeInHexAndEnablesChannels()
+    Public Sub CreateShowsTypeInHexAndEnablesChannels()
         Using f = Open()
             Click(f.Button_CreateDevice)
             Assert.Equal("3000", f.TextBox_DeviceType.Text)
@@ -95,7 +95,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ReleaseFreesTheHandleStopsPollingAndDisablesChannels()
+    Public Sub ReleaseFreesTheHandleStopsPollingAndDisablesChannels()
         Using f = Open()
             Click(f.Button_CreateDevice)
             Dim hDevice = Handle(f)
@@ -109,7 +109,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Job4_PollShowsTheInputs()
+    Public Sub PollShowsTheInputs()
         Using f = Open()
             Click(f.Button_CreateDevice)
             Click(f.CheckBox_DO3)
@@ -122,7 +122,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Job5_ClickWritesThatOutput()
+    Public Sub ClickWritesThatOutput()
         Using f = Open()
             Click(f.Button_CreateDevice)
             Click(f.CheckBox_DO2)
@@ -136,7 +136,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Job6_ClosingReleasesTheDevice()
+    Public Sub ClosingReleasesTheDevice()
         Dim f = Open()
         Click(f.Button_CreateDevice)
         Dim hDevice = Handle(f)
