@@ -17,7 +17,6 @@ Module Sys
     Dim nChannel As Integer
 
     Dim nIndex As Integer
-    Dim strVolt As String
 
     Dim Info As DAM3000M.DAM3000M_DEVICE_INFO
 
@@ -107,8 +106,7 @@ Module Sys
             For nIndex = lFirstChannel To lLastChannel
                 ' Results are indexed by channel number, so every channel from first to last must
                 ' lie in 0..7, the bounds of lValue(7).
-                strVolt = "ch[" & CStr(nIndex) & "]=&H" & Hex(lValue(nIndex)) & "  "
-                Console.Write(strVolt)
+                Console.Write("ch[" & nIndex & "]=&H" & Hex(lValue(nIndex)) & "  ")
                 ' Line breaks follow channel numbers, not the count printed. For example, with
                 ' channels 2..7 the output is ch2 ch3, a break, then ch4..ch7 and a break.
                 If ((nIndex + 1) Mod 4 = 0) Then
@@ -124,8 +122,7 @@ Module Sys
             End If
             Console.WriteLine()
             For nIndex = lFirstChannel To lLastChannel
-                strVolt = "ch[" & CStr(nIndex) & "]=&H" & Hex(lValue(nIndex)) & "  "
-                Console.Write(strVolt)
+                Console.Write("ch[" & nIndex & "]=&H" & Hex(lValue(nIndex)) & "  ")
                 If ((nIndex + 1) Mod 4 = 0) Then
                     Console.WriteLine()
                 End If
